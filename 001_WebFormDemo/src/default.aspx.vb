@@ -18,15 +18,15 @@ Public Class Cdefault
 
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' This runs on every request, postbacks included, so these values replace whatever the
-        ' user submitted.
-        firstname.Value = "Bill"
-        lastname.Value = "Gates"
-        male.Checked = True
+        If Not IsPostBack Then
+            firstname.Value = "Bill"
+            lastname.Value = "Gates"
+            male.Checked = True
 
-        '' intially check Construction, Bowling
-        Construction.Checked = True
-        Bowling.Checked = True
+            '' intially check Construction, Bowling
+            Construction.Checked = True
+            Bowling.Checked = True
+        End If
 
     End Sub
 
