@@ -2,18 +2,8 @@
 Public Class WebFormDemoTests
     Private ReadOnly Client As New HttpClient With {.BaseAddress = New Uri("http://127.0.0.1:8081/")}
 
-    ' Posts the page back as a browser does: its hidden state fields, then the given fields.
-    Private Async Function PostBack(page As String, html As String, ParamArray fields() As String) As Task(Of String)
-        Dim form As New List(Of KeyValuePair(Of String, String))
-        For Each m As Match In Regex.Matches(html, "name=""(__\w+)"" id=""\1"" value=""([^""]*)""")
-            form.Add(New KeyValuePair(Of String, String)(m.Groups(1).Value, m.Groups(2).Value))
-        Next
-        For Each field In fields
-            Dim parts = field.Split("="c)
-            form.Add(New KeyValuePair(Of String, String)(parts(0), parts(1)))
-        Next
-        Dim response = Await Client.PostAsync(page, New FormUrlEncodedContent(form))
-        Return Await response.Content.ReadAsStringAsync()
+    Private Async Function PostBack(page As String, ParamArray fields() As String) As Task(Of String)
+        Return Await (Await WebForms.PostBack(Client, page, fields)).Content.ReadAsStringAsync()
     End Function
 
     Private Shared Function Tag(html As String, id As String) As String
@@ -37,8 +27,7 @@ Public Class WebFormDemoTests
 
     <Fact>
     Public Async Function SubmitKeepsTheUsersEntries() As Task
-        Dim html = Await PostBack("default.aspx", Await Client.GetStringAsync("default.aspx"),
-                                  "firstname=Ada", "lastname=Lovelace", "gender=female", "Reading=on")
+        Dim html = Await PostBack("default.aspx", "firstname=Ada", "lastname=Lovelace", "gender=female", "Reading=on")
         Assert.Contains("value=""Ada""", Tag(html, "firstname"))
         Assert.Contains("value=""Lovelace""", Tag(html, "lastname"))
         Assert.True(IsChecked(html, "female"))
@@ -53,13 +42,13 @@ Public Class WebFormDemoTests
     <InlineData("__EVENTTARGET=checkbox1|checkbox1=on", "la case à cocher")>
     <InlineData("__EVENTTARGET=radio1|radio1=radio1", "le radio bouton")>
     Public Async Function EachControlReportsItself(fields As String, message As String) As Task
-        Dim html = Await PostBack("events.aspx", Await Client.GetStringAsync("events.aspx"), fields.Split("|"c))
+        Dim html = Await PostBack("events.aspx", fields.Split("|"c))
         Assert.Contains("<span id=""label1"">Vous avez appuyé sur " & message & "</span>", html)
     End Function
 
     <Fact>
     Public Async Function ClickWithACheckboxChangeReportsTheButton() As Task
-        Dim html = Await PostBack("events.aspx", Await Client.GetStringAsync("events.aspx"), "checkbox1=on", "button1=Bouton1")
+        Dim html = Await PostBack("events.aspx", "checkbox1=on", "button1=Bouton1")
         Assert.Contains("Vous avez appuyé sur le Bouton1", html)
     End Function
 

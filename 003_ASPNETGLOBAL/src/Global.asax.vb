@@ -34,7 +34,7 @@ Public Class [Global]
         strPath = strPath.ToLower()
 
         Select Case strPath
-            Case "homepage.aspx"
+            Case "homepage.aspx", "loginpage.aspx", "logout.aspx", "start.aspx", "throw_error.aspx", "customerror.aspx"
 
             Case Else
                 Response.Redirect("homepage.aspx?PageRequested=" & strPath)

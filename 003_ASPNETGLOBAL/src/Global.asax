@@ -1,0 +1,1 @@
+<%@ Application Inherits="ASP_NET_GLOBAL.Global" %>
