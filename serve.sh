@@ -29,6 +29,8 @@ http {
   proxy_temp_path $run/nginx/proxy;
   uwsgi_temp_path $run/nginx/uwsgi;
   scgi_temp_path $run/nginx/scgi;
+  # Mono sends the pages in UTF-8 without saying so; a browser would read them as Latin-1.
+  charset utf-8;
 CONF
 for site in 001_WebFormDemo 002_WebConfig 003_ASPNETGLOBAL 004_Security; do
   n=${site:2:1}

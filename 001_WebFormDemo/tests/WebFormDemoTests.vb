@@ -53,8 +53,10 @@ Public Class WebFormDemoTests
     End Function
 
     <Fact>
-    Public Async Function LifecycleLinesComeInOrder() As Task
-        Dim html = Await Client.GetStringAsync("events_I.aspx")
+    Public Async Function LifecycleLinesComeInOrderInUtf8() As Task
+        Dim response = Await Client.GetAsync("events_I.aspx")
+        Assert.Equal("utf-8", response.Content.Headers.ContentType.CharSet)
+        Dim html = Await response.Content.ReadAsStringAsync()
         Assert.StartsWith("<BR>Page_Init a été appelé<BR>Page_Load a été appelé" &
                           "<BR>Page_DataBinding a été exécuté<BR>Page_PreRender a été appelé", html)
     End Function
