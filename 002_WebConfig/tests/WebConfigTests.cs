@@ -28,11 +28,7 @@ namespace Web_Config.Tests
         [Fact]
         public async Task RaisingTheErrorEndsOnErrorPage500()
         {
-            var html = await client.GetStringAsync("DemoPage.aspx");
-            var form = Regex.Matches(html, "name=\"(__\\w+)\" id=\"\\1\" value=\"([^\"]*)\"")
-                .Select(m => KeyValuePair.Create(m.Groups[1].Value, m.Groups[2].Value))
-                .Append(KeyValuePair.Create("cmd_RaiseError", "Raise an error"));
-            var response = await client.PostAsync("DemoPage.aspx", new FormUrlEncodedContent(form));
+            var response = await WebForms.PostBack(client, "DemoPage.aspx", ("cmd_RaiseError", "Raise an error"));
             var page = await response.Content.ReadAsStringAsync();
             Assert.Equal("/ErrorPage500.aspx", response.RequestMessage!.RequestUri!.AbsolutePath);
             Assert.Contains("Server error", page);

@@ -1,7 +1,6 @@
 using System.Net;
 using System.Net.Http.Headers;
 using System.Text;
-using System.Text.RegularExpressions;
 using Xunit;
 
 namespace Security.Tests
@@ -51,14 +50,8 @@ namespace Security.Tests
         [Fact]
         public async Task RegisterKeepsTheTypedUserId()
         {
-            var client = SignedIn("guest", "guest-password");
-            var html = await client.GetStringAsync("WebForm2.aspx");
-            var form = Regex.Matches(html, "name=\"(__\\w+)\" id=\"\\1\" value=\"([^\"]*)\"")
-                .Select(m => KeyValuePair.Create(m.Groups[1].Value, m.Groups[2].Value))
-                .Append(KeyValuePair.Create("txtUserID", "jdoe"))
-                .Append(KeyValuePair.Create("txtPassword", "secret"))
-                .Append(KeyValuePair.Create("cmdRegister", "Register"));
-            var response = await client.PostAsync("WebForm2.aspx", new FormUrlEncodedContent(form));
+            var response = await Web_Config.Tests.WebForms.PostBack(SignedIn("guest", "guest-password"), "WebForm2.aspx",
+                ("txtUserID", "jdoe"), ("txtPassword", "secret"), ("cmdRegister", "Register"));
             Assert.Matches("<input type=\"text\" value=\"jdoe\" name=\"txtUserID\"", await response.Content.ReadAsStringAsync());
         }
 
