@@ -14,9 +14,11 @@ Public Class [Global]
         ' Créée quand la première demande est créée par un utilisateur
         ' Augmente le compteur d'utilisateur actuel
         Dim total As Integer
+        Application.Lock()
         total = Application("TotalUserCount")
         total += 1
         Application("TotalUserCount") = total
+        Application.UnLock()
     End Sub
 
     Public Sub Application_BeginRequest(ByVal Sender As Object, ByVal e As EventArgs)
@@ -51,9 +53,11 @@ Public Class [Global]
         ' Créée quand la session se termine
         ' Diminne le compteur d'utilisateur, sauvegarde le Session("UserID") et stocke dans le fichier log.
         Dim total As Integer
+        Application.Lock()
         total = Application("TotalUserCount")
         total -= 1
         Application("TotalUserCount") = total
+        Application.UnLock()
 
         Dim fs As New System.IO.FileStream("c:\ASP_NET_LOGFILE.txt", System.IO.FileMode.Append, System.IO.FileAccess.Write)
         Dim m_WriteFile As New System.IO.StreamWriter(fs)
@@ -81,13 +85,13 @@ Public Class [Global]
         strPath = Request.Path
         objErr = Server.GetLastError()
         strErrMsg = "Une erreur est survenue lors de l'accès à la page : " & strPath
-        strErrMsg = strErrMsg & ". le code erreur est : " & objErr.InnerException.Message.ToString
+        strErrMsg = strErrMsg & ". le code erreur est : " & If(objErr.InnerException, objErr).Message.ToString
 
         objLog = New System.Diagnostics.EventLog("ASP_NET_LOG")
         objLog.Log = "ASP_NET_LOG"
         objLog.Source = "ASP_NET"
         objLog.WriteEntry(strErrMsg, System.Diagnostics.EventLogEntryType.Error, 5000)
 
-        Response.Redirect("CustomError.aspx")
+        Response.Redirect("~/CustomError.aspx")
     End Sub
 End Class

@@ -36,7 +36,7 @@ Public Class HomePage
         Dim strPageRequested As String
         Dim strErrorMsg As String
 
-        strPageRequested = Request.QueryString("PageRequested").ToString.ToUpper
+        strPageRequested = UCase(Request.QueryString("PageRequested"))
 
         Select Case strPageRequested
             Case "JEANDUPONT.ASPX"

@@ -46,6 +46,7 @@ Public Class GlobalTests
         Dim html = Await Client.GetStringAsync("nobody.aspx")
         Assert.Contains("<span id=""Label1"">Utilisateur inconnu.</span>", html)
         Assert.EndsWith("@Developer Days 2002", html)
+        Assert.Contains("<span id=""Label1"">Utilisateur inconnu.</span>", Await Client.GetStringAsync("homepage.aspx"))
     End Function
 
     <Fact>
@@ -75,9 +76,10 @@ Public Class GlobalTests
         Assert.Equal("/CustomError.aspx", response.RequestMessage.RequestUri.AbsolutePath)
         Assert.Equal(before + 1, ErrorEntries(Thrown))
 
-        before = ErrorEntries("/homepage.aspx.")
-        response = Await Client.GetAsync("homepage.aspx")
+        ' A page that doesn't exist: its error wraps no other.
+        before = ErrorEntries("/nofolder/Start.aspx.")
+        response = Await Client.GetAsync("nofolder/Start.aspx")
         Assert.Equal("/CustomError.aspx", response.RequestMessage.RequestUri.AbsolutePath)
-        Assert.Equal(before + 1, ErrorEntries("/homepage.aspx."))
+        Assert.Equal(before + 1, ErrorEntries("/nofolder/Start.aspx."))
     End Function
 End Class
