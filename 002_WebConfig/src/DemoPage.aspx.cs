@@ -21,12 +21,12 @@ namespace Web_Config
         /// The setter wires no events. It only keeps the field behind one synchronized accessor,
         /// matching the other controls.
         /// </summary>
-        protected virtual System.Web.UI.WebControls.Label lbl_ConnectionString { get => _lbl_ConnectionString;[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set { if (_lbl_ConnectionString != null) { } _lbl_ConnectionString = value; if (_lbl_ConnectionString != null) { } } }
+        protected virtual System.Web.UI.WebControls.Label lbl_ConnectionString { get => _lbl_ConnectionString;[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set { _lbl_ConnectionString = value; } }
 
         [System.Runtime.CompilerServices.AccessedThroughProperty("lbl_ConnectionString")]private System.Web.UI.WebControls.Label _lbl_ConnectionString;
 
 
-        protected virtual System.Web.UI.WebControls.HyperLink hyp_404 { get => _hyp_404; [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set { if (_hyp_404 != null) { } _hyp_404 = value; if (_hyp_404 != null) { } } }
+        protected virtual System.Web.UI.WebControls.HyperLink hyp_404 { get => _hyp_404; [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set { _hyp_404 = value; } }
 
         [System.Runtime.CompilerServices.AccessedThroughProperty("hyp_404")]private System.Web.UI.WebControls.HyperLink _hyp_404;
 
