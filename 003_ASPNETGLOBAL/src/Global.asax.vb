@@ -26,7 +26,6 @@ Public Class [Global]
         ' redigée sur homepage.aspx, permet à l'utilisateur d'accèder à homepage.aspx à partir de la ligne de la requête.
         Dim strFullPath As String
         Dim strPath As String
-        Dim strPageRef As String
         Dim i As Integer
 
         strFullPath = Request.ServerVariables("URL")
@@ -85,7 +84,7 @@ Public Class [Global]
         strPath = Request.Path
         objErr = Server.GetLastError()
         strErrMsg = "Une erreur est survenue lors de l'accès à la page : " & strPath
-        strErrMsg = strErrMsg & ". le code erreur est : " & If(objErr.InnerException, objErr).Message.ToString
+        strErrMsg = strErrMsg & ". le code erreur est : " & If(objErr.InnerException, objErr).Message
 
         objLog = New System.Diagnostics.EventLog("ASP_NET_LOG")
         objLog.Log = "ASP_NET_LOG"
