@@ -34,7 +34,6 @@ Public Class HomePage
     Protected Sub LoadContent()
         ' procédure pour afficher la page demandée dans la requête de ligne.
         Dim strPageRequested As String
-        Dim strErrorMsg As String
 
         strPageRequested = UCase(Request.QueryString("PageRequested"))
 
@@ -47,36 +46,26 @@ Public Class HomePage
                 LucBernard()
             Case Else
                 Panel1.Visible = True
-                strErrorMsg = "Utilisateur inconnu."
-                Label1.Text = strErrorMsg
+                Label1.Text = "Utilisateur inconnu."
         End Select
 
     End Sub
 
     Protected Sub JeanDupont()
-        Dim strWebCat As String
-
         Panel1.Visible = True
-        strWebCat = "Le temps à Toulouse est au verglas avec une température de 0 degrés."
-        Label1.Text = strWebCat
+        Label1.Text = "Le temps à Toulouse est au verglas avec une température de 0 degrés."
         Label1.BackColor = Aquamarine
         Label1.Font.Bold = True
     End Sub
     Protected Sub PaulMartin()
-        Dim strWebCat As String
-
         Panel2.Visible = True
-        strWebCat = "Le temps à Marseille est variable avec une température de  9 degrés."
-        Label2.Text = strWebCat
+        Label2.Text = "Le temps à Marseille est variable avec une température de  9 degrés."
         Label2.BackColor = Yellow
         Label2.Font.Bold = True
     End Sub
     Protected Sub LucBernard()
-        Dim strWebCat As String
-
         Panel3.Visible = True
-        strWebCat = "Le temps à Paris est assez nuageux avec une température de 6 degrés."
-        Label3.Text = strWebCat
+        Label3.Text = "Le temps à Paris est assez nuageux avec une température de 6 degrés."
         Label3.BackColor = PapayaWhip
         Label3.Font.Bold = True
     End Sub
