@@ -20,7 +20,7 @@ namespace Security.Tests
         [Theory]
         [InlineData(null)]
         [InlineData("wrong-password")]
-        public async Task WithoutTheRightCredentialsTheSiteAsksForThem(string? password)
+        public async Task WithoutTheRightCredentialsTheSiteAsksForThem(string password)
         {
             var client = password == null ? new HttpClient() : SignedIn("administrator", password);
             var response = await client.GetAsync("http://127.0.0.1:8084/CDefault.aspx");
